@@ -1,0 +1,6 @@
+''' <summary>
+''' Image holder form; each picture box loads its image from this form's resources.
+''' </summary>
+Public Class graphics
+
+End Class
