@@ -197,6 +197,11 @@ Partial Public Class MainFrm
         End If
     End Sub
 
+    'Clear Game Info button
+    Private Sub btn_clear_Click(sender As System.Object, e As System.EventArgs) Handles btn_clear.Click
+        Clear_Info()
+    End Sub
+
 #Region "Menu buttons pushed"
     ''' <summary>
     ''' A running game is only reset after the player confirms and then confirms the player choice.

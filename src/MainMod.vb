@@ -41,7 +41,7 @@ Module MainMod
                 DisAllowDropOnAll()
                 ' A drag only starts for a pawn of the current player that was given a move for
                 ' this throw. Only its single destination accepts the drop.
-                If (Pawns(IAmThisIndex).MyColor = PlayerSequence(CurrentPlayer).myColor And Pawns(IAmThisIndex).CanMove = True) Then
+                If (Pawns(IAmThisIndex).MyColor = PlayerSequence(CurrentPlayer).myColor And Pawns(IAmThisIndex).CanMove = True) And Waiting4Selection Then
                     MouseIsDown = True
                     Pawns(IAmThisIndex).Destination.AllowDrop = True
                     myFocusKader.Parent = Pawns(IAmThisIndex).Destination
@@ -119,6 +119,10 @@ Module MainMod
         MainFrm.btn_cast.Image = graphics.pb_cast_disabled.Image
         MainFrm.btn_cast.Enabled = False    ' door spelen wordt pb_cast_disabled plaatje getoond.
         Waiting4Selection = True
+        ' Moves of an earlier throw no longer count.
+        For x = 0 To Pawns.Length - 1
+            Pawns(x).CanMove = False
+        Next
 
         ' =====================================
         ' By now, the StickValue is known.

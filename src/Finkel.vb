@@ -1,0 +1,9 @@
+''' <summary>
+''' A few words on Professor Irving Finkel.
+''' </summary>
+Public Class Finkel
+
+    Private Sub btn_ok_Click(sender As Object, e As EventArgs) Handles btn_ok.Click
+        Me.Close()
+    End Sub
+End Class
