@@ -28,8 +28,11 @@ Module SavedGames
     Public Sub SaveCurrentGame(ByVal Description As String)
         OpenSaveGamesDb()
         Dim Id As Long
+        ' While this dialog is modal, Mono reports btn_cast.Enabled as False with the main form. The cast
+        ' button is enabled exactly when no selection is pending, as btn_cast_MouseEnter shows it.
+        Dim CastEnabled As Boolean = Not Waiting4Selection
         Using Cmd = NewCommand("INSERT INTO SAVEGAMES (GAMESTAGE, CURRENT_PLAYER, TXT_INFO, STICK1, STICK2, STICK3, STICK4, DESCRIPTION, BTN_CAST_ENABLED) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8); SELECT last_insert_rowid();",
-                               GameStage, CurrentPlayer, MainFrm.txt_info.Text, CInt(MainFrm.stick1.Tag), CInt(MainFrm.stick2.Tag), CInt(MainFrm.stick3.Tag), CInt(MainFrm.stick4.Tag), Description, MainFrm.btn_cast.Enabled)
+                               GameStage, CurrentPlayer, MainFrm.txt_info.Text, CInt(MainFrm.stick1.Tag), CInt(MainFrm.stick2.Tag), CInt(MainFrm.stick3.Tag), CInt(MainFrm.stick4.Tag), Description, CastEnabled)
             Id = Cmd.ExecuteScalar()
         End Using
         For x = 0 To Pawns.Length - 1

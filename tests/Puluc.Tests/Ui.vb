@@ -75,6 +75,27 @@ Friend Module Ui
         DoBoardDragDrop(ToCell, Nothing, From, ToCell)
     End Sub
 
+    ''' <summary>
+    ''' Points Connect at a new empty database file.
+    ''' </summary>
+    Sub NewDb()
+        Connect.Close()
+        Connect.ConnectionString = "Data Source=" & IO.Path.GetTempFileName() & ";version=3;"
+    End Sub
+
+    Function Scalar(Sql As String, ParamArray Values() As Object) As Object
+        Using Cmd = NewCommand(Sql, Values)
+            Return Cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' The images of the program's graphics form, as this thread's default instance holds them.
+    ''' </summary>
+    Function Art() As graphics
+        Return Puluc.My.MyProject.Forms.graphics
+    End Function
+
     Function LogText(Frm As MainFrm) As String
         Return String.Join(vbLf, Frm.lst_log.Items.Cast(Of String)())
     End Function
