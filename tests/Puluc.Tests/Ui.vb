@@ -14,6 +14,7 @@ Friend Module Ui
                 Try
                     GameStage = "Idle"
                     CancelWasPressed = False
+                    MouseIsDown = False
                     Dim Frm = Puluc.My.MyProject.Forms.MainFrm
                     Frm.Show()
                     Application.DoEvents()
