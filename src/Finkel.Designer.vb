@@ -11,8 +11,7 @@ Partial Class Finkel
         lbl_finkel.Location = New Point(12, 12)
         lbl_finkel.Size = New Size(320, 90)
         lbl_finkel.Text = "Irving Finkel is a British philologist and Assyriologist, curator of cuneiform tablets " &
-                          "at the British Museum. He studies the board games of the past and wrote on Puluc, " &
-                          "the game of the Maya that this program plays."
+                          "at the British Museum. He studies the board games of the ancient world and how they were played."
         ' btn_ok
         btn_ok.Location = New Point(257, 110)
         btn_ok.Size = New Size(75, 23)

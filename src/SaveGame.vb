@@ -4,7 +4,9 @@
 Public Class SaveGame
 
     Private Sub SaveGame_VisibleChanged(sender As Object, e As EventArgs) Handles MyBase.VisibleChanged
-        If Visible Then txt_description.Text = ""
+        If Not Visible Then Exit Sub
+        txt_description.Text = ""
+        ActiveControl = txt_description
     End Sub
 
     Private Sub btn_ok_Click(sender As Object, e As EventArgs) Handles btn_ok.Click
