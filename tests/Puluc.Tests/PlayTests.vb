@@ -86,9 +86,7 @@ Public Class PlayTests
     Public Sub ACaptureTakesTheStackAndFreesOwnPiecesAndTheStackMovesWithItsTop()
         Run(Sub(F)
                 SetUpNewGame()
-                Play(4, F.pb_red_home1, F.pb_F5)
-                Play(5, F.pb_green_home1, F.pb_E5)
-                Play(1, F.pb_F5, F.pb_E5)
+                PlayToACapture(F)
                 Assert.Equal(F.pb_E4, Pawns(5).MyCurrentLocation)
                 Assert.True(Pawns(5).Captured)
                 Assert.Same(Art.pb_green_captured.Image, F.pb_E4.Image)
@@ -113,9 +111,7 @@ Public Class PlayTests
     Public Sub APawnPastTheCorridorGoesHomeAndTheOpponentsItCarriedLeaveTheGame()
         Run(Sub(F)
                 SetUpNewGame()
-                Play(4, F.pb_red_home1, F.pb_F5)
-                Play(5, F.pb_green_home1, F.pb_E5)
-                Play(1, F.pb_F5, F.pb_E5)
+                PlayToACapture(F)
                 Play(1, F.pb_green_home2, F.pb_A5)
                 Play(5, F.pb_E5, F.pb_green_home3)
                 Assert.Equal(F.pb_red_home1, Pawns(0).MyCurrentLocation)
@@ -136,10 +132,8 @@ Public Class PlayTests
                     Pawns(x).MyCurrentLocation = F.WasteBin
                     Pawns(x).Captured = True
                 Next
-                Play(4, F.pb_red_home1, F.pb_F5)
-                Play(5, F.pb_green_home1, F.pb_E5)
                 Dim Texts = ""
-                OnDialog(AddressOf IsMessageBox, Sub(d) Texts = Answer(d, "OK"), Sub() Play(1, F.pb_F5, F.pb_E5))
+                OnDialog(AddressOf IsMessageBox, Sub(d) Texts = Answer(d, "OK"), Sub() PlayToACapture(F))
                 Assert.Contains("Game over, Player1 wins the Game.", Texts)
                 Assert.True(F.crown.Visible)
                 Assert.Equal("Idle", GameStage)

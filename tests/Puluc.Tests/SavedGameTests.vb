@@ -17,20 +17,11 @@ Public Class SavedGameTests
                  Sub() F.ToolStripMenuItem5.PerformClick())
     End Sub
 
-    ''' <summary>
-    ''' Red enters at F5, Green at E5, and Red captures it there.
-    ''' </summary>
-    Private Shared Sub PlayToACapture(F As MainFrm)
-        SetUpNewGame()
-        Play(4, F.pb_red_home1, F.pb_F5)
-        Play(5, F.pb_green_home1, F.pb_E5)
-        Play(1, F.pb_F5, F.pb_E5)
-    End Sub
-
     <Fact>
     Public Sub SavingWritesTheBoardAsItStands()
         NewDb()
         Run(Sub(F)
+                SetUpNewGame()
                 PlayToACapture(F)
                 SaveAs(F, "after the capture")
                 Dim Id = Scalar("SELECT ID FROM SAVEGAMES WHERE DESCRIPTION = @p0", "after the capture")
@@ -57,6 +48,7 @@ Public Class SavedGameTests
     Public Sub RestoringPutsTheSavedGameBackAndPlayGoesOnFromThere()
         NewDb()
         Run(Sub(F)
+                SetUpNewGame()
                 PlayToACapture(F)
                 SaveAs(F, "saved")
                 Play(3, F.pb_green_home2, F.pb_C5)

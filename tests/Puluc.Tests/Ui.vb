@@ -77,6 +77,15 @@ Friend Module Ui
     End Sub
 
     ''' <summary>
+    ''' Red enters at F5, Green at E5, and Red captures it there.
+    ''' </summary>
+    Sub PlayToACapture(F As MainFrm)
+        Play(4, F.pb_red_home1, F.pb_F5)
+        Play(5, F.pb_green_home1, F.pb_E5)
+        Play(1, F.pb_F5, F.pb_E5)
+    End Sub
+
+    ''' <summary>
     ''' Points Connect at a new empty database file.
     ''' </summary>
     Sub NewDb()
