@@ -2,9 +2,11 @@ Public Class StartTests
     <Fact>
     Public Sub MainFormLoadsWithPawnsHomeAndNewGameAsksFirstPlayerToCast()
         Run(Sub(F)
-                Assert.Equal(F.pb_red_home1, Pawns(0).MyCurrentLocation)
-                Assert.Equal(F.pb_green_home5, Pawns(9).MyCurrentLocation)
-                Assert.Equal("pb_red_home3", F.pb_red_home3.Tag)
+                For x = 0 To 9
+                    Dim Home = If(x < 5, "pb_red_home" & (x + 1), "pb_green_home" & (x - 4))
+                    Assert.Equal(Home, Pawns(x).MyCurrentLocation.Name)
+                    Assert.Equal(Home, F.Controls(Home).Tag)
+                Next
                 Assert.Equal("1", F.stick4.Tag)
                 SetUpNewGame()
                 Assert.Equal("Running", GameStage)
