@@ -200,6 +200,7 @@ Partial Public Class MainFrm
     'Clear Game Info button
     Private Sub btn_clear_Click(sender As System.Object, e As System.EventArgs) Handles btn_clear.Click
         Clear_Info()
+        lst_log.Items.Clear()
     End Sub
 
 #Region "Menu buttons pushed"

@@ -3,8 +3,10 @@ Public Class HelpTests
     Public Sub ClearButtonEmptiesTheGameInfo()
         Run(Sub(F)
                 SetUpNewGame()
+                log("a line of the game")
                 F.btn_clear.PerformClick()
                 Assert.Equal("", F.txt_info.Text)
+                Assert.Empty(F.lst_log.Items)
             End Sub)
     End Sub
 
