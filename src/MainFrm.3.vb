@@ -70,6 +70,7 @@ Partial Public Class MainFrm
         DiceClickBeingProcessed = True
         ' While a stone still has to be chosen, no new throw is made.
         If Waiting4Selection Then
+            DiceClickBeingProcessed = False
             Exit Sub
         End If
         ' The disabled image is set and painted before the long animation starts. Enabled = False

@@ -122,6 +122,7 @@ Module MainMod
         ' Moves of an earlier throw no longer count.
         For x = 0 To Pawns.Length - 1
             Pawns(x).CanMove = False
+            Pawns(x).Destination = Nothing
         Next
 
         ' =====================================

@@ -12,6 +12,7 @@ Public Class PlayTests
                 F.btn_cast_Click(Nothing, Nothing)
                 Assert.Equal(Lines, F.lst_log.Items.Count)
                 Assert.False(F.btn_cast.Enabled)
+                Assert.False(DiceClickBeingProcessed)
             End Sub)
     End Sub
 
@@ -48,6 +49,7 @@ Public Class PlayTests
                 ProcessThrow(1)
                 Press(F.pb_F6)
                 Assert.False(F.focus_kader.Visible)
+                Assert.Null(Pawns(0).Destination)
                 SetUpNewGame()
                 Press(F.pb_red_home2)
                 Assert.False(F.focus_kader.Visible)
