@@ -149,7 +149,7 @@ Partial Public Class MainFrm
     ''' Handler names differ only in letter case here and there; VB names are case-insensitive and
     ''' binding is by the Handles clause.
     ''' </summary>
-    Private Sub pb_A9_dragenter(sender As Object, e As DragEventArgs) Handles pb_A9.DragEnter
+    Private Sub pb_A9_DragEnter(sender As Object, e As DragEventArgs) Handles pb_A9.DragEnter
 
         Dim targetbox As PictureBox = DirectCast(sender, PictureBox)
 
@@ -202,7 +202,7 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub pb_A7_dragenter(sender As Object, e As DragEventArgs) Handles pb_A7.DragEnter
+    Private Sub pb_A7_DragEnter(sender As Object, e As DragEventArgs) Handles pb_A7.DragEnter
 
         Dim targetbox As PictureBox = DirectCast(sender, PictureBox)
 
@@ -210,7 +210,7 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub pb_A7_dragdrop(sender As Object, e As DragEventArgs) Handles pb_A7.DragDrop
+    Private Sub pb_A7_DragDrop(sender As Object, e As DragEventArgs) Handles pb_A7.DragDrop
 
         Dim sourcebox As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
 
@@ -251,7 +251,7 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub pb_A6_dragenter(sender As Object, e As DragEventArgs) Handles pb_A6.DragEnter
+    Private Sub pb_A6_DragEnter(sender As Object, e As DragEventArgs) Handles pb_A6.DragEnter
 
         Dim targetbox As PictureBox = DirectCast(sender, PictureBox)
 
@@ -259,7 +259,7 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub pb_A6_dragdrop(sender As Object, e As DragEventArgs) Handles pb_A6.DragDrop
+    Private Sub pb_A6_DragDrop(sender As Object, e As DragEventArgs) Handles pb_A6.DragDrop
 
         Dim sourcebox As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
 
@@ -300,7 +300,7 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub pb_A5_dragenter(sender As Object, e As DragEventArgs) Handles pb_A5.DragEnter
+    Private Sub pb_A5_DragEnter(sender As Object, e As DragEventArgs) Handles pb_A5.DragEnter
 
         Dim targetbox As PictureBox = DirectCast(sender, PictureBox)
 
@@ -308,7 +308,7 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub pb_A5_dragdrop(sender As Object, e As DragEventArgs) Handles pb_A5.DragDrop
+    Private Sub pb_A5_DragDrop(sender As Object, e As DragEventArgs) Handles pb_A5.DragDrop
 
         Dim sourcebox As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
 
@@ -349,7 +349,7 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub pb_A4_dragenter(sender As Object, e As DragEventArgs) Handles pb_A4.DragEnter
+    Private Sub pb_A4_DragEnter(sender As Object, e As DragEventArgs) Handles pb_A4.DragEnter
 
         Dim targetbox As PictureBox = DirectCast(sender, PictureBox)
 
@@ -357,7 +357,7 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub pb_A4_dragdrop(sender As Object, e As DragEventArgs) Handles pb_A4.DragDrop
+    Private Sub pb_A4_DragDrop(sender As Object, e As DragEventArgs) Handles pb_A4.DragDrop
 
         Dim sourcebox As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
 
@@ -398,7 +398,7 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub pb_A3_dragenter(sender As Object, e As DragEventArgs) Handles pb_A3.DragEnter
+    Private Sub pb_A3_DragEnter(sender As Object, e As DragEventArgs) Handles pb_A3.DragEnter
 
         Dim targetbox As PictureBox = DirectCast(sender, PictureBox)
 
@@ -406,7 +406,7 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub pb_A3_dragdrop(sender As Object, e As DragEventArgs) Handles pb_A3.DragDrop
+    Private Sub pb_A3_DragDrop(sender As Object, e As DragEventArgs) Handles pb_A3.DragDrop
 
         Dim sourcebox As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
 
@@ -447,7 +447,7 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub pb_A8_dragenter(sender As Object, e As DragEventArgs) Handles pb_A8.DragEnter
+    Private Sub pb_A8_DragEnter(sender As Object, e As DragEventArgs) Handles pb_A8.DragEnter
 
         Dim targetbox As PictureBox = DirectCast(sender, PictureBox)
 
@@ -455,7 +455,7 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub pb_A8_dragdrop(sender As Object, e As DragEventArgs) Handles pb_A8.DragDrop
+    Private Sub pb_A8_DragDrop(sender As Object, e As DragEventArgs) Handles pb_A8.DragDrop
 
         Dim sourcebox As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
 
@@ -496,7 +496,7 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub pb_A2_dragenter(sender As Object, e As DragEventArgs) Handles pb_A2.DragEnter
+    Private Sub pb_A2_DragEnter(sender As Object, e As DragEventArgs) Handles pb_A2.DragEnter
 
         Dim targetbox As PictureBox = DirectCast(sender, PictureBox)
 
@@ -539,17 +539,13 @@ Partial Public Class MainFrm
 
     End Sub
 
-    ''' <summary>
-    ''' The I-row handlers insert an underscore in the method name (pb_I_1) that the field (pb_I1)
-    ''' does not have. The Handles clause is what ties them together.
-    ''' </summary>
-    Private Sub pb_I_1_MouseUp(sender As Object, e As MouseEventArgs) Handles pb_I1.MouseUp
+    Private Sub pb_I1_MouseUp(sender As Object, e As MouseEventArgs) Handles pb_I1.MouseUp
 
         DoBoardMouseUp(sender, e)
 
     End Sub
 
-    Private Sub pb_I_1_dragenter(sender As Object, e As DragEventArgs) Handles pb_I1.DragEnter
+    Private Sub pb_I1_DragEnter(sender As Object, e As DragEventArgs) Handles pb_I1.DragEnter
 
         Dim targetbox As PictureBox = DirectCast(sender, PictureBox)
 
@@ -557,7 +553,7 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub pb_I_1_DragDrop(sender As Object, e As DragEventArgs) Handles pb_I1.DragDrop
+    Private Sub pb_I1_DragDrop(sender As Object, e As DragEventArgs) Handles pb_I1.DragDrop
 
         Dim sourcebox As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
 
@@ -567,19 +563,19 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub pb_I_1_MouseMove(sender As Object, e As MouseEventArgs) Handles pb_I1.MouseMove
+    Private Sub pb_I1_MouseMove(sender As Object, e As MouseEventArgs) Handles pb_I1.MouseMove
 
         DoBoardMouseMove(sender, e)
 
     End Sub
 
-    Private Sub pb_I_1_MouseDown(sender As Object, e As MouseEventArgs) Handles pb_I1.MouseDown
+    Private Sub pb_I1_MouseDown(sender As Object, e As MouseEventArgs) Handles pb_I1.MouseDown
 
         DoBoardMouseDown(sender, e)
 
     End Sub
 
-    Private Sub pb_I_1MouseLeave(sender As Object, e As EventArgs) Handles pb_I1.MouseLeave
+    Private Sub pb_I1MouseLeave(sender As Object, e As EventArgs) Handles pb_I1.MouseLeave
 
         DoBoardMouseLeave(sender, e)
 
@@ -589,20 +585,20 @@ Partial Public Class MainFrm
     ''' leavebox must name the same field as the Handles clause, here pb_I1 and not a neighbouring
     ''' square.
     ''' </summary>
-    Private Sub pb_I_1_DragLeave(sender As Object, e As EventArgs) Handles pb_I1.DragLeave
+    Private Sub pb_I1_DragLeave(sender As Object, e As EventArgs) Handles pb_I1.DragLeave
 
         Dim leavebox As PictureBox = pb_I1
         DoBoardDragLeave(sender, e, leavebox)
 
     End Sub
 
-    Private Sub pb_I_9_MouseUp(sender As Object, e As MouseEventArgs) Handles pb_I9.MouseUp
+    Private Sub pb_I9_MouseUp(sender As Object, e As MouseEventArgs) Handles pb_I9.MouseUp
 
         DoBoardMouseUp(sender, e)
 
     End Sub
 
-    Private Sub pb_I_9_dragenter(sender As Object, e As DragEventArgs) Handles pb_I9.DragEnter
+    Private Sub pb_I9_DragEnter(sender As Object, e As DragEventArgs) Handles pb_I9.DragEnter
 
         Dim targetbox As PictureBox = DirectCast(sender, PictureBox)
 
@@ -610,7 +606,7 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub pb_I_9_DragDrop(sender As Object, e As DragEventArgs) Handles pb_I9.DragDrop
+    Private Sub pb_I9_DragDrop(sender As Object, e As DragEventArgs) Handles pb_I9.DragDrop
 
         Dim sourcebox As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
 
@@ -620,38 +616,38 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub pb_I_9_MouseMove(sender As Object, e As MouseEventArgs) Handles pb_I9.MouseMove
+    Private Sub pb_I9_MouseMove(sender As Object, e As MouseEventArgs) Handles pb_I9.MouseMove
 
         DoBoardMouseMove(sender, e)
 
     End Sub
 
-    Private Sub pb_I_9_MouseDown(sender As Object, e As MouseEventArgs) Handles pb_I9.MouseDown
+    Private Sub pb_I9_MouseDown(sender As Object, e As MouseEventArgs) Handles pb_I9.MouseDown
 
         DoBoardMouseDown(sender, e)
 
     End Sub
 
-    Private Sub pb_I_9MouseLeave(sender As Object, e As EventArgs) Handles pb_I9.MouseLeave
+    Private Sub pb_I9MouseLeave(sender As Object, e As EventArgs) Handles pb_I9.MouseLeave
 
         DoBoardMouseLeave(sender, e)
 
     End Sub
 
-    Private Sub pb_I_9_DragLeave(sender As Object, e As EventArgs) Handles pb_I9.DragLeave
+    Private Sub pb_I9_DragLeave(sender As Object, e As EventArgs) Handles pb_I9.DragLeave
 
         Dim leavebox As PictureBox = pb_I9
         DoBoardDragLeave(sender, e, leavebox)
 
     End Sub
 
-    Private Sub pb_I_7_MouseUp(sender As Object, e As MouseEventArgs) Handles pb_I7.MouseUp
+    Private Sub pb_I7_MouseUp(sender As Object, e As MouseEventArgs) Handles pb_I7.MouseUp
 
         DoBoardMouseUp(sender, e)
 
     End Sub
 
-    Private Sub pb_I_7_DragEnter(sender As Object, e As DragEventArgs) Handles pb_I7.DragEnter
+    Private Sub pb_I7_DragEnter(sender As Object, e As DragEventArgs) Handles pb_I7.DragEnter
 
         Dim targetbox As PictureBox = DirectCast(sender, PictureBox)
 
@@ -659,7 +655,7 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub pb_I_7_DragDrop(sender As Object, e As DragEventArgs) Handles pb_I7.DragDrop
+    Private Sub pb_I7_DragDrop(sender As Object, e As DragEventArgs) Handles pb_I7.DragDrop
 
         Dim sourcebox As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
 
@@ -669,38 +665,38 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub pb_I_7_MouseMove(sender As Object, e As MouseEventArgs) Handles pb_I7.MouseMove
+    Private Sub pb_I7_MouseMove(sender As Object, e As MouseEventArgs) Handles pb_I7.MouseMove
 
         DoBoardMouseMove(sender, e)
 
     End Sub
 
-    Private Sub pb_I_7_MouseDown(sender As Object, e As MouseEventArgs) Handles pb_I7.MouseDown
+    Private Sub pb_I7_MouseDown(sender As Object, e As MouseEventArgs) Handles pb_I7.MouseDown
 
         DoBoardMouseDown(sender, e)
 
     End Sub
 
-    Private Sub pb_I_7MouseLeave(sender As Object, e As EventArgs) Handles pb_I7.MouseLeave
+    Private Sub pb_I7MouseLeave(sender As Object, e As EventArgs) Handles pb_I7.MouseLeave
 
         DoBoardMouseLeave(sender, e)
 
     End Sub
 
-    Private Sub pb_I_7_DragLeave(sender As Object, e As EventArgs) Handles pb_I7.DragLeave
+    Private Sub pb_I7_DragLeave(sender As Object, e As EventArgs) Handles pb_I7.DragLeave
 
         Dim leavebox As PictureBox = pb_I7
         DoBoardDragLeave(sender, e, leavebox)
 
     End Sub
 
-    Private Sub pb_I_6_MouseUp(sender As Object, e As MouseEventArgs) Handles pb_I6.MouseUp
+    Private Sub pb_I6_MouseUp(sender As Object, e As MouseEventArgs) Handles pb_I6.MouseUp
 
         DoBoardMouseUp(sender, e)
 
     End Sub
 
-    Private Sub pb_I_6_DragEnter(sender As Object, e As DragEventArgs) Handles pb_I6.DragEnter
+    Private Sub pb_I6_DragEnter(sender As Object, e As DragEventArgs) Handles pb_I6.DragEnter
 
         Dim targetbox As PictureBox = DirectCast(sender, PictureBox)
 
@@ -708,7 +704,7 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub pb_I_6_DragDrop(sender As Object, e As DragEventArgs) Handles pb_I6.DragDrop
+    Private Sub pb_I6_DragDrop(sender As Object, e As DragEventArgs) Handles pb_I6.DragDrop
 
         Dim sourcebox As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
 
@@ -718,38 +714,38 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub pb_I_6_MouseMove(sender As Object, e As MouseEventArgs) Handles pb_I6.MouseMove
+    Private Sub pb_I6_MouseMove(sender As Object, e As MouseEventArgs) Handles pb_I6.MouseMove
 
         DoBoardMouseMove(sender, e)
 
     End Sub
 
-    Private Sub pb_I_6_MouseDown(sender As Object, e As MouseEventArgs) Handles pb_I6.MouseDown
+    Private Sub pb_I6_MouseDown(sender As Object, e As MouseEventArgs) Handles pb_I6.MouseDown
 
         DoBoardMouseDown(sender, e)
 
     End Sub
 
-    Private Sub pb_I_6MouseLeave(sender As Object, e As EventArgs) Handles pb_I6.MouseLeave
+    Private Sub pb_I6MouseLeave(sender As Object, e As EventArgs) Handles pb_I6.MouseLeave
 
         DoBoardMouseLeave(sender, e)
 
     End Sub
 
-    Private Sub pb_I_6_DragLeave(sender As Object, e As EventArgs) Handles pb_I6.DragLeave
+    Private Sub pb_I6_DragLeave(sender As Object, e As EventArgs) Handles pb_I6.DragLeave
 
         Dim leavebox As PictureBox = pb_I6
         DoBoardDragLeave(sender, e, leavebox)
 
     End Sub
 
-    Private Sub pb_I_5_MouseUp(sender As Object, e As MouseEventArgs) Handles pb_I5.MouseUp
+    Private Sub pb_I5_MouseUp(sender As Object, e As MouseEventArgs) Handles pb_I5.MouseUp
 
         DoBoardMouseUp(sender, e)
 
     End Sub
 
-    Private Sub pb_I_5_DragEnter(sender As Object, e As DragEventArgs) Handles pb_I5.DragEnter
+    Private Sub pb_I5_DragEnter(sender As Object, e As DragEventArgs) Handles pb_I5.DragEnter
 
         Dim targetbox As PictureBox = DirectCast(sender, PictureBox)
 
@@ -757,7 +753,7 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub pb_I_5_DragDrop(sender As Object, e As DragEventArgs) Handles pb_I5.DragDrop
+    Private Sub pb_I5_DragDrop(sender As Object, e As DragEventArgs) Handles pb_I5.DragDrop
 
         Dim sourcebox As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
 
@@ -767,38 +763,38 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub pb_I_5_MouseMove(sender As Object, e As MouseEventArgs) Handles pb_I5.MouseMove
+    Private Sub pb_I5_MouseMove(sender As Object, e As MouseEventArgs) Handles pb_I5.MouseMove
 
         DoBoardMouseMove(sender, e)
 
     End Sub
 
-    Private Sub pb_I_5_MouseDown(sender As Object, e As MouseEventArgs) Handles pb_I5.MouseDown
+    Private Sub pb_I5_MouseDown(sender As Object, e As MouseEventArgs) Handles pb_I5.MouseDown
 
         DoBoardMouseDown(sender, e)
 
     End Sub
 
-    Private Sub pb_I_5MouseLeave(sender As Object, e As EventArgs) Handles pb_I5.MouseLeave
+    Private Sub pb_I5MouseLeave(sender As Object, e As EventArgs) Handles pb_I5.MouseLeave
 
         DoBoardMouseLeave(sender, e)
 
     End Sub
 
-    Private Sub pb_I_5_DragLeave(sender As Object, e As EventArgs) Handles pb_I5.DragLeave
+    Private Sub pb_I5_DragLeave(sender As Object, e As EventArgs) Handles pb_I5.DragLeave
 
         Dim leavebox As PictureBox = pb_I5
         DoBoardDragLeave(sender, e, leavebox)
 
     End Sub
 
-    Private Sub pb_I_4_MouseUp(sender As Object, e As MouseEventArgs) Handles pb_I4.MouseUp
+    Private Sub pb_I4_MouseUp(sender As Object, e As MouseEventArgs) Handles pb_I4.MouseUp
 
         DoBoardMouseUp(sender, e)
 
     End Sub
 
-    Private Sub pb_I_4_DragEnter(sender As Object, e As DragEventArgs) Handles pb_I4.DragEnter
+    Private Sub pb_I4_DragEnter(sender As Object, e As DragEventArgs) Handles pb_I4.DragEnter
 
         Dim targetbox As PictureBox = DirectCast(sender, PictureBox)
 
@@ -806,7 +802,7 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub pb_I_4_DragDrop(sender As Object, e As DragEventArgs) Handles pb_I4.DragDrop
+    Private Sub pb_I4_DragDrop(sender As Object, e As DragEventArgs) Handles pb_I4.DragDrop
 
         Dim sourcebox As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
 
@@ -816,38 +812,38 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub pb_I_4_MouseMove(sender As Object, e As MouseEventArgs) Handles pb_I4.MouseMove
+    Private Sub pb_I4_MouseMove(sender As Object, e As MouseEventArgs) Handles pb_I4.MouseMove
 
         DoBoardMouseMove(sender, e)
 
     End Sub
 
-    Private Sub pb_I_4_MouseDown(sender As Object, e As MouseEventArgs) Handles pb_I4.MouseDown
+    Private Sub pb_I4_MouseDown(sender As Object, e As MouseEventArgs) Handles pb_I4.MouseDown
 
         DoBoardMouseDown(sender, e)
 
     End Sub
 
-    Private Sub pb_I_4MouseLeave(sender As Object, e As EventArgs) Handles pb_I4.MouseLeave
+    Private Sub pb_I4MouseLeave(sender As Object, e As EventArgs) Handles pb_I4.MouseLeave
 
         DoBoardMouseLeave(sender, e)
 
     End Sub
 
-    Private Sub pb_I_4_DragLeave(sender As Object, e As EventArgs) Handles pb_I4.DragLeave
+    Private Sub pb_I4_DragLeave(sender As Object, e As EventArgs) Handles pb_I4.DragLeave
 
         Dim leavebox As PictureBox = pb_I4
         DoBoardDragLeave(sender, e, leavebox)
 
     End Sub
 
-    Private Sub pb_I_3_MouseUp(sender As Object, e As MouseEventArgs) Handles pb_I3.MouseUp
+    Private Sub pb_I3_MouseUp(sender As Object, e As MouseEventArgs) Handles pb_I3.MouseUp
 
         DoBoardMouseUp(sender, e)
 
     End Sub
 
-    Private Sub pb_I_3_DragEnter(sender As Object, e As DragEventArgs) Handles pb_I3.DragEnter
+    Private Sub pb_I3_DragEnter(sender As Object, e As DragEventArgs) Handles pb_I3.DragEnter
 
         Dim targetbox As PictureBox = DirectCast(sender, PictureBox)
 
@@ -855,7 +851,7 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub pb_I_3_DragDrop(sender As Object, e As DragEventArgs) Handles pb_I3.DragDrop
+    Private Sub pb_I3_DragDrop(sender As Object, e As DragEventArgs) Handles pb_I3.DragDrop
 
         Dim sourcebox As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
 
@@ -865,25 +861,25 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub pb_I_3_MouseMove(sender As Object, e As MouseEventArgs) Handles pb_I3.MouseMove
+    Private Sub pb_I3_MouseMove(sender As Object, e As MouseEventArgs) Handles pb_I3.MouseMove
 
         DoBoardMouseMove(sender, e)
 
     End Sub
 
-    Private Sub pb_I_3_MouseDown(sender As Object, e As MouseEventArgs) Handles pb_I3.MouseDown
+    Private Sub pb_I3_MouseDown(sender As Object, e As MouseEventArgs) Handles pb_I3.MouseDown
 
         DoBoardMouseDown(sender, e)
 
     End Sub
 
-    Private Sub pb_I_3MouseLeave(sender As Object, e As EventArgs) Handles pb_I3.MouseLeave
+    Private Sub pb_I3MouseLeave(sender As Object, e As EventArgs) Handles pb_I3.MouseLeave
 
         DoBoardMouseLeave(sender, e)
 
     End Sub
 
-    Private Sub pb_I_3_DragLeave(sender As Object, e As EventArgs) Handles pb_I3.DragLeave
+    Private Sub pb_I3_DragLeave(sender As Object, e As EventArgs) Handles pb_I3.DragLeave
 
         Dim leavebox As PictureBox = pb_I3
         DoBoardDragLeave(sender, e, leavebox)
@@ -894,13 +890,13 @@ Partial Public Class MainFrm
     ''' pb_I8 routes through the same shared board routines as the other squares, so changes to
     ''' those routines apply here too.
     ''' </summary>
-    Private Sub pb_I_8_MouseUp(sender As Object, e As MouseEventArgs) Handles pb_I8.MouseUp
+    Private Sub pb_I8_MouseUp(sender As Object, e As MouseEventArgs) Handles pb_I8.MouseUp
 
         DoBoardMouseUp(sender, e)
 
     End Sub
 
-    Private Sub pb_I_8_dragenter(sender As Object, e As DragEventArgs) Handles pb_I8.DragEnter
+    Private Sub pb_I8_DragEnter(sender As Object, e As DragEventArgs) Handles pb_I8.DragEnter
 
         Dim targetbox As PictureBox = DirectCast(sender, PictureBox)
 
@@ -912,7 +908,7 @@ Partial Public Class MainFrm
     ''' sourcebox can be Nothing here as in the other drop handlers, and sendingbox is the
     ''' destination square.
     ''' </summary>
-    Private Sub pb_I_8_dragdrop(sender As Object, e As DragEventArgs) Handles pb_I8.DragDrop
+    Private Sub pb_I8_DragDrop(sender As Object, e As DragEventArgs) Handles pb_I8.DragDrop
 
         Dim sourcebox As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
 

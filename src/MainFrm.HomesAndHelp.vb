@@ -7,18 +7,18 @@ Partial Public Class MainFrm
   ''' there. A square only takes part in play for the events whose handlers name it in a Handles
   ''' clause.
   ''' </summary>
-  Private Sub pb_I_8_MouseMove(sender As Object, e As MouseEventArgs) Handles pb_I8.MouseMove
+  Private Sub pb_I8_MouseMove(sender As Object, e As MouseEventArgs) Handles pb_I8.MouseMove
     DoBoardMouseMove(sender, e)
 
 
   End Sub
 
-  Private Sub pb_I_8_MouseDown(sender As Object, e As MouseEventArgs) Handles pb_I8.MouseDown
+  Private Sub pb_I8_MouseDown(sender As Object, e As MouseEventArgs) Handles pb_I8.MouseDown
     DoBoardMouseDown(sender, e)
 
   End Sub
 
-  Private Sub pb_I_8MouseLeave(sender As Object, e As EventArgs) Handles pb_I8.MouseLeave
+  Private Sub pb_I8MouseLeave(sender As Object, e As EventArgs) Handles pb_I8.MouseLeave
     DoBoardMouseLeave(sender, e)
 
   End Sub
@@ -27,12 +27,12 @@ Partial Public Class MainFrm
   ''' The square's own field is passed as the third argument. It is the same object as sender,
   ''' because this handler is attached to pb_I8 alone.
   ''' </summary>
-  Private Sub pb_I_8_DragLeave(sender As Object, e As EventArgs) Handles pb_I8.DragLeave
+  Private Sub pb_I8_DragLeave(sender As Object, e As EventArgs) Handles pb_I8.DragLeave
     DoBoardDragLeave(sender, e, pb_I8)
 
   End Sub
 
-  Private Sub pb_I_2_MouseUp(sender As Object, e As MouseEventArgs) Handles pb_I2.MouseUp
+  Private Sub pb_I2_MouseUp(sender As Object, e As MouseEventArgs) Handles pb_I2.MouseUp
    DoBoardMouseUp(sender, e)
   End Sub
 
@@ -41,7 +41,7 @@ Partial Public Class MainFrm
   ''' with Option Strict Off. It would throw InvalidCastException for any other sender, which cannot
   ''' happen while pb_I2 is the only control in the Handles list.
   ''' </summary>
-  Private Sub pb_I_2_DragEnter(sender As Object, e As DragEventArgs) Handles pb_I2.DragEnter
+  Private Sub pb_I2_DragEnter(sender As Object, e As DragEventArgs) Handles pb_I2.DragEnter
     Dim mytag As PictureBox = sender
     DoBoardDragEnter(sender, e, mytag)
   End Sub
@@ -50,7 +50,7 @@ Partial Public Class MainFrm
  ''' droppedchip is the piece being dragged and vorvor is the square it lands on, which is always
  ''' the sender here.
  ''' </summary>
- Private Sub pb_I_2_DragDrop(sender As Object, e As DragEventArgs) Handles pb_I2.DragDrop
+ Private Sub pb_I2_DragDrop(sender As Object, e As DragEventArgs) Handles pb_I2.DragDrop
 
     Dim droppedchip, vorvor As System.Windows.Forms.PictureBox
     ' GetData returns Nothing when the drag carries no PictureBox format, so DoBoardDragDrop can
@@ -61,19 +61,19 @@ Partial Public Class MainFrm
 
   End Sub
 
-  Private Sub pb_I_2_MouseMove(sender As Object, e As MouseEventArgs) Handles pb_I2.MouseMove
+  Private Sub pb_I2_MouseMove(sender As Object, e As MouseEventArgs) Handles pb_I2.MouseMove
     DoBoardMouseMove(sender, e)
   End Sub
 
-  Private Sub pb_I_2_MouseDown(sender As Object, e As MouseEventArgs) Handles pb_I2.MouseDown
+  Private Sub pb_I2_MouseDown(sender As Object, e As MouseEventArgs) Handles pb_I2.MouseDown
     DoBoardMouseDown(sender, e)
   End Sub
 
-  Private Sub pb_I_2MouseLeave(sender As Object, e As EventArgs) Handles pb_I2.MouseLeave
+  Private Sub pb_I2MouseLeave(sender As Object, e As EventArgs) Handles pb_I2.MouseLeave
     DoBoardMouseLeave(sender, e)
   End Sub
 
-  Private Sub pb_I_2_DragLeave(sender As Object, e As EventArgs) Handles pb_I2.DragLeave
+  Private Sub pb_I2_DragLeave(sender As Object, e As EventArgs) Handles pb_I2.DragLeave
     DoBoardDragLeave(sender, e, pb_I2)
   End Sub
 
