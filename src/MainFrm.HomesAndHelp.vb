@@ -42,22 +42,22 @@ Partial Public Class MainFrm
   ''' happen while pb_I2 is the only control in the Handles list.
   ''' </summary>
   Private Sub pb_I2_DragEnter(sender As Object, e As DragEventArgs) Handles pb_I2.DragEnter
-    Dim mytag As PictureBox = sender
-    DoBoardDragEnter(sender, e, mytag)
+    Dim pb As PictureBox = sender
+    DoBoardDragEnter(sender, e, pb)
   End Sub
 
  ''' <summary>
- ''' droppedchip is the piece being dragged and vorvor is the square it lands on, which is always
+ ''' pb_source is the piece being dragged and pb_sender is the square it lands on, which is always
  ''' the sender here.
  ''' </summary>
  Private Sub pb_I2_DragDrop(sender As Object, e As DragEventArgs) Handles pb_I2.DragDrop
 
-    Dim droppedchip, vorvor As System.Windows.Forms.PictureBox
+    Dim pb_source, pb_sender As System.Windows.Forms.PictureBox
     ' GetData returns Nothing when the drag carries no PictureBox format, so DoBoardDragDrop can
     ' receive Nothing as the dropped chip and has to cope with it.
-    droppedchip = e.Data.GetData(GetType(PictureBox))
-    vorvor = sender
-    DoBoardDragDrop(sender, e, droppedchip, vorvor)
+    pb_source = e.Data.GetData(GetType(PictureBox))
+    pb_sender = sender
+    DoBoardDragDrop(sender, e, pb_source, pb_sender)
 
   End Sub
 
@@ -90,18 +90,18 @@ Partial Public Class MainFrm
   Private Sub pb_green_home2_DragEnter(sender As Object, e As DragEventArgs) Handles pb_green_home2.DragEnter
     ' This uses the same implicit cast from sender as pb_I2, and it is valid only because this
     ' control is the sole source of the event.
-    Dim mytag As PictureBox = sender
-    DoBoardDragEnter(sender, e, mytag)
+    Dim pb As PictureBox = sender
+    DoBoardDragEnter(sender, e, pb)
 
   End Sub
 
   Private Sub pb_green_home2_DragDrop(sender As Object, e As DragEventArgs) Handles pb_green_home2.DragDrop
 
 
-    Dim droppedchip, vorvor As System.Windows.Forms.PictureBox
-    droppedchip = e.Data.GetData(GetType(PictureBox))
-    vorvor = sender
-    DoBoardDragDrop(sender, e, droppedchip, vorvor)
+    Dim pb_source, pb_sender As System.Windows.Forms.PictureBox
+    pb_source = e.Data.GetData(GetType(PictureBox))
+    pb_sender = sender
+    DoBoardDragDrop(sender, e, pb_source, pb_sender)
 
   End Sub
 
@@ -127,17 +127,17 @@ Partial Public Class MainFrm
   End Sub
 
   Private Sub pb_green_home3_DragEnter(sender As Object, e As DragEventArgs) Handles pb_green_home3.DragEnter
-    Dim mytag As PictureBox = sender
-    DoBoardDragEnter(sender, e, mytag)
+    Dim pb As PictureBox = sender
+    DoBoardDragEnter(sender, e, pb)
 
   End Sub
 
   Private Sub pb_green_home3_DragDrop(sender As Object, e As DragEventArgs) Handles pb_green_home3.DragDrop
 
-    Dim droppedchip, vorvor As System.Windows.Forms.PictureBox
-    droppedchip = e.Data.GetData(GetType(PictureBox))
-    vorvor = sender
-    DoBoardDragDrop(sender, e, droppedchip, vorvor)
+    Dim pb_source, pb_sender As System.Windows.Forms.PictureBox
+    pb_source = e.Data.GetData(GetType(PictureBox))
+    pb_sender = sender
+    DoBoardDragDrop(sender, e, pb_source, pb_sender)
   End Sub
 
   Private Sub pb_green_home3_MouseMove(sender As Object, e As MouseEventArgs) Handles pb_green_home3.MouseMove
@@ -164,17 +164,17 @@ Partial Public Class MainFrm
   End Sub
 
   Private Sub pb_green_home4_DragEnter(sender As Object, e As DragEventArgs) Handles pb_green_home4.DragEnter
-    Dim mytag As PictureBox = sender
-    DoBoardDragEnter(sender, e, mytag)
+    Dim pb As PictureBox = sender
+    DoBoardDragEnter(sender, e, pb)
 
   End Sub
 
   Private Sub pb_green_home4_DragDrop(sender As Object, e As DragEventArgs) Handles pb_green_home4.DragDrop
 
-    Dim droppedchip, vorvor As System.Windows.Forms.PictureBox
-    droppedchip = e.Data.GetData(GetType(PictureBox))
-    vorvor = sender
-    DoBoardDragDrop(sender, e, droppedchip, vorvor)
+    Dim pb_source, pb_sender As System.Windows.Forms.PictureBox
+    pb_source = e.Data.GetData(GetType(PictureBox))
+    pb_sender = sender
+    DoBoardDragDrop(sender, e, pb_source, pb_sender)
 
 
   End Sub
@@ -203,18 +203,18 @@ Partial Public Class MainFrm
   End Sub
 
   Private Sub pb_green_home5_DragEnter(sender As Object, e As DragEventArgs) Handles pb_green_home5.DragEnter
-    Dim mytag As PictureBox = sender
-    DoBoardDragEnter(sender, e, mytag)
+    Dim pb As PictureBox = sender
+    DoBoardDragEnter(sender, e, pb)
 
   End Sub
 
   Private Sub pb_green_home5_DragDrop(sender As Object, e As DragEventArgs) Handles pb_green_home5.DragDrop
 
 
-    Dim droppedchip, vorvor As System.Windows.Forms.PictureBox
-    droppedchip = e.Data.GetData(GetType(PictureBox))
-    vorvor = sender
-    DoBoardDragDrop(sender, e, droppedchip, vorvor)
+    Dim pb_source, pb_sender As System.Windows.Forms.PictureBox
+    pb_source = e.Data.GetData(GetType(PictureBox))
+    pb_sender = sender
+    DoBoardDragDrop(sender, e, pb_source, pb_sender)
 
   End Sub
 
@@ -242,18 +242,18 @@ Partial Public Class MainFrm
   End Sub
 
   Private Sub pb_green_home1_DragEnter(sender As Object, e As DragEventArgs) Handles pb_green_home1.DragEnter
-    Dim mytag As PictureBox = sender
-    DoBoardDragEnter(sender, e, mytag)
+    Dim pb As PictureBox = sender
+    DoBoardDragEnter(sender, e, pb)
   End Sub
 
   Private Sub pb_green_home1_DragDrop(sender As Object, e As DragEventArgs) Handles pb_green_home1.DragDrop
 
-    Dim droppedchip, vorvor As System.Windows.Forms.PictureBox
+    Dim pb_source, pb_sender As System.Windows.Forms.PictureBox
 
-    droppedchip = e.Data.GetData(GetType(PictureBox))
-    vorvor = sender
+    pb_source = e.Data.GetData(GetType(PictureBox))
+    pb_sender = sender
 
-    DoBoardDragDrop(sender, e, droppedchip, vorvor)
+    DoBoardDragDrop(sender, e, pb_source, pb_sender)
 
 
   End Sub
@@ -280,18 +280,18 @@ Partial Public Class MainFrm
   End Sub
 
   Private Sub pb_red_home2_DragEnter(sender As Object, e As DragEventArgs) Handles pb_red_home2.DragEnter
-    Dim mytag As PictureBox = sender
-    DoBoardDragEnter(sender, e, mytag)
+    Dim pb As PictureBox = sender
+    DoBoardDragEnter(sender, e, pb)
   End Sub
 
   Private Sub pb_red_home2_DragDrop(sender As Object, e As DragEventArgs) Handles pb_red_home2.DragDrop
 
-    Dim droppedchip, vorvor As System.Windows.Forms.PictureBox
+    Dim pb_source, pb_sender As System.Windows.Forms.PictureBox
 
-    droppedchip = e.Data.GetData(GetType(PictureBox))
-    vorvor = sender
+    pb_source = e.Data.GetData(GetType(PictureBox))
+    pb_sender = sender
 
-    DoBoardDragDrop(sender, e, droppedchip, vorvor)
+    DoBoardDragDrop(sender, e, pb_source, pb_sender)
 
   End Sub
 
@@ -316,18 +316,18 @@ Partial Public Class MainFrm
   End Sub
 
   Private Sub pb_red_home3_DragEnter(sender As Object, e As DragEventArgs) Handles pb_red_home3.DragEnter
-    Dim mytag As PictureBox = sender
-    DoBoardDragEnter(sender, e, mytag)
+    Dim pb As PictureBox = sender
+    DoBoardDragEnter(sender, e, pb)
   End Sub
 
   Private Sub pb_red_home3_DragDrop(sender As Object, e As DragEventArgs) Handles pb_red_home3.DragDrop
 
-    Dim droppedchip, vorvor As System.Windows.Forms.PictureBox
+    Dim pb_source, pb_sender As System.Windows.Forms.PictureBox
 
-    droppedchip = e.Data.GetData(GetType(PictureBox))
-    vorvor = sender
+    pb_source = e.Data.GetData(GetType(PictureBox))
+    pb_sender = sender
 
-    DoBoardDragDrop(sender, e, droppedchip, vorvor)
+    DoBoardDragDrop(sender, e, pb_source, pb_sender)
 
   End Sub
 
@@ -355,18 +355,18 @@ Partial Public Class MainFrm
   End Sub
 
   Private Sub pb_red_home4_DragEnter(sender As Object, e As DragEventArgs) Handles pb_red_home4.DragEnter
-    Dim mytag As PictureBox = sender
-    DoBoardDragEnter(sender, e, mytag)
+    Dim pb As PictureBox = sender
+    DoBoardDragEnter(sender, e, pb)
   End Sub
 
   Private Sub pb_red_home4_DragDrop(sender As Object, e As DragEventArgs) Handles pb_red_home4.DragDrop
 
-    Dim droppedchip, vorvor As System.Windows.Forms.PictureBox
+    Dim pb_source, pb_sender As System.Windows.Forms.PictureBox
 
-    droppedchip = e.Data.GetData(GetType(PictureBox))
-    vorvor = sender
+    pb_source = e.Data.GetData(GetType(PictureBox))
+    pb_sender = sender
 
-    DoBoardDragDrop(sender, e, droppedchip, vorvor)
+    DoBoardDragDrop(sender, e, pb_source, pb_sender)
 
   End Sub
 
@@ -394,18 +394,18 @@ Partial Public Class MainFrm
   End Sub
 
   Private Sub pb_red_home5_DragEnter(sender As Object, e As DragEventArgs) Handles pb_red_home5.DragEnter
-    Dim mytag As PictureBox = sender
-    DoBoardDragEnter(sender, e, mytag)
+    Dim pb As PictureBox = sender
+    DoBoardDragEnter(sender, e, pb)
   End Sub
 
   Private Sub pb_red_home5_DragDrop(sender As Object, e As DragEventArgs) Handles pb_red_home5.DragDrop
 
-    Dim droppedchip, vorvor As System.Windows.Forms.PictureBox
+    Dim pb_source, pb_sender As System.Windows.Forms.PictureBox
 
-    droppedchip = e.Data.GetData(GetType(PictureBox))
-    vorvor = sender
+    pb_source = e.Data.GetData(GetType(PictureBox))
+    pb_sender = sender
 
-    DoBoardDragDrop(sender, e, droppedchip, vorvor)
+    DoBoardDragDrop(sender, e, pb_source, pb_sender)
 
   End Sub
 
@@ -434,18 +434,18 @@ Partial Public Class MainFrm
   End Sub
 
   Private Sub pb_red_home1_DragEnter(sender As Object, e As DragEventArgs) Handles pb_red_home1.DragEnter
-    Dim mytag As PictureBox = sender
-    DoBoardDragEnter(sender, e, mytag)
+    Dim pb As PictureBox = sender
+    DoBoardDragEnter(sender, e, pb)
   End Sub
 
   Private Sub pb_red_home1_DragDrop(sender As Object, e As DragEventArgs) Handles pb_red_home1.DragDrop
 
-    Dim droppedchip, vorvor As System.Windows.Forms.PictureBox
+    Dim pb_source, pb_sender As System.Windows.Forms.PictureBox
 
-    droppedchip = e.Data.GetData(GetType(PictureBox))
-    vorvor = sender
+    pb_source = e.Data.GetData(GetType(PictureBox))
+    pb_sender = sender
 
-    DoBoardDragDrop(sender, e, droppedchip, vorvor)
+    DoBoardDragDrop(sender, e, pb_source, pb_sender)
 
   End Sub
 
