@@ -1,7 +1,7 @@
 Partial Public Class MainFrm
     Inherits System.Windows.Forms.Form
 
-    '棋子拖曳/滑鼠移動至棋子
+    ' Dragging a piece, or the mouse moving onto one
     Private Sub pb_F9_MouseDown(sender As Object, e As MouseEventArgs) Handles pb_F9.MouseDown
         ' Each square forwards the raw event unchanged, so all per-square behaviour lives in the
         ' shared Do* routines. The square is identified only through sender.

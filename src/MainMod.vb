@@ -150,10 +150,10 @@ Module MainMod
         ' For this reason, we do not preselect allowDrop here.
         ' =====================================
         Select Case PlayerSequence(CurrentPlayer).myTypeOfPlayer
-            Case "Human Opponent"
+            Case HumanOpponent
                 Info(PlayerSequence(CurrentPlayer).myAlias & " please make your move.")
             ' The computer plays the first entry, which is the highest profit after sorting.
-            Case "Computer Opponent"
+            Case ComputerOpponent
                 Info(PlayerSequence(CurrentPlayer).myAlias & " makes his move.")
                 Select Case PlayerSequence(CurrentPlayer).myColor
                     Case "Red"
@@ -207,7 +207,7 @@ Module MainMod
         ' =====================================
         ' In a Stickgame with two humans, we do not automatically throw for the player.
         ' =====================================
-        If GameStage = "Running" And PlayerSequence(CurrentPlayer).myTypeOfPlayer = "Computer Opponent" Then
+        If GameStage = "Running" And PlayerSequence(CurrentPlayer).myTypeOfPlayer = ComputerOpponent Then
             ' The cast button handler is called directly with Nothing for sender and e, so it must
             ' not use them. This only happens while the game is running.
             MainFrm.btn_cast_Click(Nothing, Nothing)
@@ -242,7 +242,6 @@ Module MainMod
         If Debugrun Then WriteLog("[GetPossibleMovesRed] start")
 
         If PossibleMoves IsNot Nothing Then
-            PossibleMoves = Nothing
             PossibleMoves = Nothing
         End If
         Dim PMx As Integer = 0
@@ -386,7 +385,6 @@ Module MainMod
         If Debugrun Then WriteLog("[GetPossibleMovesGreen] start")
 
         If PossibleMoves IsNot Nothing Then
-            PossibleMoves = Nothing
             PossibleMoves = Nothing
         End If
         Dim PMx As Integer = 0
